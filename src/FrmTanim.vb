@@ -28,7 +28,8 @@ Public Class FrmTanim
     End Sub
     Private Sub FrmTanim_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-
+            ' No record is loaded yet, so Sil starts by the same rule that follows txtId.
+            txtId_TextChanged(txtId, EventArgs.Empty)
             Liste()
             'gelen denetimlerden herhangi biri çalıştırılınca alacağımız sonuçların görsel yapısı.
             Dim obredex As New ObredexCommon.Obredex.Views.Grid(GridView2)
