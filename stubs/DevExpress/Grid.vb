@@ -148,10 +148,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
     ''' </summary>
     Public Class GridView
         Inherits Base.BaseView
-        Public ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
+        Friend ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
             .AllowUserToDeleteRows = False, .AllowUserToResizeRows = False, .MultiSelect = False, .AutoGenerateColumns = False,
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .BackgroundColor = SystemColors.Window}
-        Public ReadOnly Footer As New Label With {.Dock = DockStyle.Bottom, .Height = 20, .Visible = False, .TextAlign = ContentAlignment.MiddleLeft}
+        Friend ReadOnly Footer As New Label With {.Dock = DockStyle.Bottom, .Height = 20, .Visible = False, .TextAlign = ContentAlignment.MiddleLeft}
         Public ReadOnly Columns As New GridColumnCollection, Appearance As New ViewAppearance, OptionsView As New GridOptionsView,
             OptionsBehavior As New GridOptions, OptionsFilter As New GridOptions, OptionsFind As New GridOptions,
             OptionsMenu As New GridOptions, OptionsSelection As New GridOptions
