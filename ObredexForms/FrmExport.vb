@@ -20,16 +20,16 @@ Public Class FrmExport
             Dim Dugme As New Button With {.Text = Bicim, .Location = New Point(10 + Controls.Count * 92, 12), .Width = 84}
             AddHandler Dugme.Click, AddressOf Dugme_Click
             Controls.Add(Dugme)
-            CancelButton = Dugme
         Next
+        CancelButton = CType(Controls(2), Button)
     End Sub
 
     Private Sub Dugme_Click(sender As Object, e As EventArgs)
-        Dim Bicim As String = CType(sender, Button).Text
         If sender Is CancelButton Then
             Close()
             Exit Sub
         End If
+        Dim Bicim As String = CType(sender, Button).Text
         Dim Uzanti As String = Bicim.ToLowerInvariant
         Using Saver As New SaveFileDialog With {.FileName = Baslik, .Filter = Bicim & " Dosyaları (*." & Uzanti & ")|*." & Uzanti, .RestoreDirectory = True}
             If Saver.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
