@@ -218,7 +218,7 @@ Namespace DevExpress.XtraEditors
             MyBase.Apply()
             For Each b In Controls.OfType(Of Button).ToList : Controls.Remove(b) : Next
             For Each eb In Properties.Buttons
-                Dim b As New Button With {.Text = "...", .Width = 22, .Dock = DockStyle.Right, .Tag = eb}
+                Dim b As New Button With {.Text = "...", .Width = 22, .Dock = DockStyle.Right}
                 AddHandler b.Click, Sub() RaiseEvent ButtonClick(Me, New ButtonPressedEventArgs(eb))
                 Controls.Add(b)
             Next
@@ -396,7 +396,7 @@ Namespace DevExpress.XtraEditors
                     For Each b In hb : Controls.Remove(b) : Next
                     hb.Clear()
                     For Each x In CustomHeaderButtons.OfType(Of ButtonsPanelControl.GroupBoxButton)
-                        Dim b As New Button With {.Text = x.Caption, .Image = x.ImageOptions?.Image, .Height = 20, .Tag = x,
+                        Dim b As New Button With {.Text = x.Caption, .Image = x.ImageOptions?.Image, .Height = 20,
                             .TextImageRelation = TextImageRelation.ImageBeforeText, .Width = TextRenderer.MeasureText(x.Caption, Font).Width + 30}
                         AddHandler b.Click, Sub() RaiseEvent CustomButtonClick(Me, New XtraBars.Docking2010.BaseButtonEventArgs(x))
                         hb.Add(b) : Controls.Add(b)
