@@ -155,15 +155,19 @@ Public Class IslerTest
         Ekran.Ekle("Alfa")
         Ekran.Ekle("Beta")
         Ekran.Ekle("Gama")
+        Ekran.Ekle("Şüphe")
+        Ekran.Ekle("Döğüş")
+        Ekran.Ekle("Çöp")
         Using e As New Ekran
             e.Tus(Keys.F5)
             Assert.Equal(0, e.Gorunum("GridControl2").Columns.Count)
-            e.Kontrol(Of MemoEdit)("txtSorgu").Text = "select denbaslik, densure from tdenetim where denbaslik like '%a'"
+            ' The query goes uppercased; text still compares case-insensitively, Turkish letters too.
+            e.Kontrol(Of MemoEdit)("txtSorgu").Text = "select denbaslik, densure from tdenetim where denbaslik like '%a' or denbaslik = 'şüphe' or denbaslik like '%öğ%'"
             e.Tikla("F5 - Çalıştır")
             Dim Sonuc = e.Tablo("GridControl2")
             Assert.Equal({"DENBASLIK", "DENSURE"}, From c As DataGridViewColumn In Sonuc.Columns Select c.HeaderText)
-            Assert.Equal({"Alfa", "Beta", "Gama"}, e.Satirlar("GridControl2", "DENBASLIK"))
-            Assert.Equal("3", Sonuc.Parent.Controls.OfType(Of Label).Single.Text.Trim)
+            Assert.Equal({"Alfa", "Beta", "Gama", "Şüphe", "Döğüş"}, e.Satirlar("GridControl2", "DENBASLIK"))
+            Assert.Equal("5", Sonuc.Parent.Controls.OfType(Of Label).Single.Text.Trim)
             Assert.Empty(e.Mesajlar)
         End Using
     End Sub

@@ -307,8 +307,30 @@ Module Program
             Dim m = Regex.Match(x, "\bTOP\s*\(?\s*(\d+)\s*\)?", IC)
             If n = "" AndAlso m.Success Then n = " LIMIT " & m.Groups(1).Value : x = x.Remove(m.Index, m.Length)
             If i < p.Length - 1 Then x = Regex.Replace(x, "\bN$", "")
+            If Regex.IsMatch(s, "^\s*CREATE\s+TABLE\b", IC) Then x = Regex.Replace(x, "\bN?(VAR)?CHAR\b(\s*\(\s*\d+\s*\))?|\bN?TEXT\b", "$0 COLLATE CI", IC)
             p(i) = x
         Next
         Return String.Join("'", p).TrimEnd & n
     End Function
+
+    ' Text columns compare as SQL Server's default collation does: case-insensitively, accents kept.
+    ' Mono.Data.Sqlite registers these attributed functions on every connection itself.
+    <SqliteFunction(Name:="CI", FuncType:=FunctionType.Collation)>
+    Class Ci
+        Inherits SqliteFunction
+        Public Overrides Function Compare(a As String, b As String) As Integer
+            Return String.Compare(a, b, StringComparison.InvariantCultureIgnoreCase)
+        End Function
+    End Class
+
+    ' LIKE with % and _, case-insensitive as the collation above.
+    <SqliteFunction(Name:="like", Arguments:=2, FuncType:=FunctionType.Scalar)>
+    Class CiLike
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a As Object()) As Object
+            If a(0) Is DBNull.Value OrElse a(1) Is DBNull.Value Then Return DBNull.Value
+            Dim r = "^" & Regex.Escape(a(0).ToString).Replace("%", ".*").Replace("_", ".") & "$"
+            Return If(Regex.IsMatch(a(1).ToString, r, IC Or RegexOptions.Singleline Or RegexOptions.CultureInvariant), 1, 0)
+        End Function
+    End Class
 End Module
