@@ -298,7 +298,7 @@ Module Program
 
     ' Translates one statement; TOP n becomes LIMIT n at its end.
     Function Tr(s As String) As String
-        Dim p = s.Split("'"c), n = ""
+        Dim p = s.Split("'"c), n = "", ct = Regex.IsMatch(s, "^\s*CREATE\s+TABLE\b", IC)
         For i = 0 To p.Length - 1 Step 2
             Dim x = p(i)
             For j = 0 To Rep.GetUpperBound(0)
@@ -307,7 +307,7 @@ Module Program
             Dim m = Regex.Match(x, "\bTOP\s*\(?\s*(\d+)\s*\)?", IC)
             If n = "" AndAlso m.Success Then n = " LIMIT " & m.Groups(1).Value : x = x.Remove(m.Index, m.Length)
             If i < p.Length - 1 Then x = Regex.Replace(x, "\bN$", "")
-            If Regex.IsMatch(s, "^\s*CREATE\s+TABLE\b", IC) Then x = Regex.Replace(x, "\bN?(VAR)?CHAR\b(\s*\(\s*\d+\s*\))?|\bN?TEXT\b", "$0 COLLATE CI", IC)
+            If ct Then x = Regex.Replace(x, "\bN?(VAR)?CHAR\b(\s*\(\s*\d+\s*\))?|\bN?TEXT\b", "$0 COLLATE CI", IC)
             p(i) = x
         Next
         Return String.Join("'", p).TrimEnd & n
