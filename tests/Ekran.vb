@@ -46,6 +46,8 @@ Public Class Ekran
 
     Public Sub New(Optional Baglanti As String = Nothing, Optional Yanit As String = Nothing)
         If Yanit IsNot Nothing Then Yanitlar.Enqueue(Yanit)
+        ' Mono's file box opens on the Desktop when the folder it remembers is gone; give it a real one.
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Path.GetTempPath)
         Form = New FrmTanim(If(Baglanti, Ekran.Baglanti))
         Form.Show()
         Application.DoEvents()
