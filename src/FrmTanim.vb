@@ -118,6 +118,7 @@ Public Class FrmTanim
             Else
                 Dr.Close()
             End If
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try

@@ -51,6 +51,7 @@ Public Class IslerTest
             Assert.False(e.Kontrol(Of ToggleSwitch)("chkDurum").IsOn)
             Assert.True(e.Dugme("Sil").Enabled)
             Assert.Empty(e.Mesajlar)
+            Assert.Equal(ConnectionState.Closed, CType(e.Form.GetType.GetField("Baglan", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(e.Form), SqlClient.SqlConnection).State)
         End Using
     End Sub
 
