@@ -206,8 +206,8 @@ Public Class FrmTanim
             Baglan.Open()
             Dim cmd As SqlClient.SqlCommand = New SqlClient.SqlCommand
             cmd.Connection = Baglan
-            ' Uppercasing also changes the case of any text literals inside the query.
-            cmd.CommandText = txtSorgu.Text.ToUpper.Trim
+            ' Only the text outside quotes is uppercased, so text literals keep their case.
+            cmd.CommandText = String.Join("'", txtSorgu.Text.Trim.Split("'"c).Select(Function(Parca, i) If(i Mod 2 = 0, Parca.ToUpper, Parca)))
             Dim Ds As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(cmd)
             Dim Dt As DataTable = New DataTable
             Ds.Fill(Dt)

@@ -170,6 +170,10 @@ Public Class IslerTest
             Assert.Equal({"Alfa", "Beta", "Gama", "Şüphe", "Döğüş"}, e.Satirlar("GridControl2", "DENBASLIK"))
             Assert.Equal("5", Sonuc.Parent.Controls.OfType(Of Label).Single.Text.Trim)
             Assert.Empty(e.Mesajlar)
+            ' Text literals keep their case.
+            e.Kontrol(Of MemoEdit)("txtSorgu").Text = "select 'Açık kayıt' as durum"
+            e.Tus(Keys.F5)
+            Assert.Equal({"Açık kayıt"}, e.Satirlar("GridControl2", "DURUM"))
         End Using
     End Sub
 
