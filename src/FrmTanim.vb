@@ -206,8 +206,9 @@ Public Class FrmTanim
             Baglan.Open()
             Dim cmd As SqlClient.SqlCommand = New SqlClient.SqlCommand
             cmd.Connection = Baglan
-            ' Only the text outside quotes is uppercased, so text literals keep their case.
-            cmd.CommandText = String.Join("'", txtSorgu.Text.Trim.Split("'"c).Select(Function(Parca, i) If(i Mod 2 = 0, Parca.ToUpper, Parca)))
+            ' Only the text outside quotes is uppercased, so text literals keep their case; the
+            ' invariant culture keeps i as I on a Turkish system.
+            cmd.CommandText = String.Join("'", txtSorgu.Text.Trim.Split("'"c).Select(Function(Parca, i) If(i Mod 2 = 0, Parca.ToUpperInvariant, Parca)))
             Dim Ds As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(cmd)
             Dim Dt As DataTable = New DataTable
             Ds.Fill(Dt)

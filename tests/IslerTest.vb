@@ -170,9 +170,13 @@ Public Class IslerTest
             Assert.Equal({"Alfa", "Beta", "Gama", "Şüphe", "Döğüş"}, e.Satirlar("GridControl2", "DENBASLIK"))
             Assert.Equal("5", Sonuc.Parent.Controls.OfType(Of Label).Single.Text.Trim)
             Assert.Empty(e.Mesajlar)
-            ' Text literals keep their case.
-            e.Kontrol(Of MemoEdit)("txtSorgu").Text = "select 'Açık kayıt' as durum"
-            e.Tus(Keys.F5)
+            ' Text literals keep their case, and a Turkish system does not turn i into İ.
+            Dim Kultur = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("tr-TR")
+            e.Kontrol(Of MemoEdit)("txtSorgu").Text = "select 'Açık kayıt' as durum from tdenetim where denbaslik like 'alfa'"
+            e.Tus(Keys.F5, "OK")
+            Threading.Thread.CurrentThread.CurrentCulture = Kultur
+            Assert.Empty(e.Mesajlar)
             Assert.Equal({"Açık kayıt"}, e.Satirlar("GridControl2", "DURUM"))
         End Using
     End Sub
