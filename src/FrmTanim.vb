@@ -280,7 +280,7 @@ Public Class FrmTanim
             Msg.Hata(ex)
         End Try
     End Sub
-    Private Sub btnSill_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSil.ItemClick
+    Private Sub btnSil_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSil.ItemClick
         Try
             If Msg.Sor(Msg.AskDelete, True) = DialogResult.OK Then
             Else
