@@ -22,7 +22,7 @@ Public Class FrmTanim
         ' The machine name is used only when no user code was set earlier. Liste and saves are
         ' scoped to this value.
         If ObredexCommon.Islemler.KulKod Is Nothing Then
-            ObredexCommon.Islemler.KulKod = My.Computer.Name.ToString.Trim
+            ObredexCommon.Islemler.KulKod = My.Computer.Name.Trim
         End If
 
     End Sub
@@ -337,7 +337,7 @@ Public Class FrmTanim
             ' An empty id gives 0, and 0 selects the INSERT branch below.
             Dim RefNo As Integer = If(txtId.Text.Trim = "", 0, CInt(txtId.Text.Trim))
             ' This Boolean is concatenated into the command text as True or False.
-            Dim Durum As Boolean = If(chkDurum.IsOn, 1, 0)
+            Dim Durum As Boolean = chkDurum.IsOn
             Dim Uyari As String = If(txtuyari.SelectedItem Is Nothing, "", txtuyari.SelectedItem.ToString)
             cmd.Parameters.AddWithValue("@Uyari", Uyari)
             cmd.Parameters.AddWithValue("@Baslik", txtBaslik.Text.Trim)
